@@ -127,6 +127,28 @@ Public Class frmLAUN
         File_DragEnter(sender, e, True)
     End Sub
 
+    Private Sub lstTTL_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        Dim htiCLK As ListViewHitTestInfo = lstTTL.HitTest(e.X, e.Y)
+        If htiCLK.Item Is Nothing OrElse htiCLK.SubItem Is Nothing Then Exit Sub
+
+        ' Only NAME (2) and MEMO (3) are edited in place; a double-click on the other columns
+        ' still starts the game.
+        typCLK.intCOL = htiCLK.Item.SubItems.IndexOf(htiCLK.SubItem)
+        If typCLK.intCOL <> 2 And typCLK.intCOL <> 3 Then Exit Sub
+        typCLK.intROW = htiCLK.Item.Index
+        typCLK.strTXT = htiCLK.SubItem.Text
+
+        'エディットをセルに重ねる
+        With htiCLK.SubItem.Bounds
+            txtEDI.SetBounds(lstTTL.Left + .X + 2, lstTTL.Top + .Y + 2, .Width, .Height)
+        End With
+        txtEDI.Text = typCLK.strTXT
+        txtEDI.Visible = True
+        txtEDI.BringToFront()
+        Me.BeginInvoke(New FocusDelegate(AddressOf txtEDI.Focus))
+    End Sub
+
     Private Sub txtEDI_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEDI.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
