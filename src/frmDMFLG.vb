@@ -166,6 +166,7 @@ Public Class frmDMFLG
         If Me.Visible = True Then
             Me.Hide()
             e.Cancel = True
+            Exit Sub
         End If
         colCHK = Nothing
         colLBL = Nothing

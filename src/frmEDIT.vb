@@ -474,14 +474,14 @@ Public Class frmEDIT
         Dim ctrWRK() As Control
         Cursor.Current = Cursors.WaitCursor
 
+        'やっつけだけど
+        frmFLG.Engine = GetFLE(cmbPATH.Text)
+
         'その他パラメータ返す先
         ctrWRK = pnlOTR.Controls.Find(sender.tag, True)
         frmFLG.TXT_OTHER = ctrWRK(0)
         ctrWRK = pnlOTR.Controls.Find(Mid(sender.tag, 1, Len(sender.tag) - 2), True)
         frmFLG.CHK_OTHER = ctrWRK(0)
-
-        'やっつけだけど
-        frmFLG.Engine = GetFLE(cmbPATH.Text)
 
         'バカみたいに間が必要だよなぁ・・・
         frmFLG.Show(Me)

@@ -41,9 +41,11 @@ Public Class frmENG
                     frmLAUN.PAT.Remove(strTMP)
                 End If
             Next
-            ' The new path is inserted at the selected row, and only then is the old row removed.
-            ADD_ENG(Me.lstENG.SelectedIndex)
-            DEL_ENG(Me.lstENG.SelectedIndex)
+            ' The new path is inserted at the selected row, and only then is the old row, now one
+            ' below, removed; the index is kept because not every ListBox moves its selection.
+            Dim intIDX As Integer = Me.lstENG.SelectedIndex
+            ADD_ENG(intIDX)
+            DEL_ENG(intIDX + 1)
             frmLAUN.CHANGE = True
         End If
     End Sub
