@@ -205,6 +205,13 @@ Public Class JobTests
     Public Sub DroppedFilesMakeAFilledEntry()
         Run(Sub()
                 Dim frm = Start(strINI)
+                ' The list takes files, not a folder.
+                For Each strDRG In {Stub, IO.Path.GetDirectoryName(Stub)}
+                    Dim argENT As New DragEventArgs(New DataObject(DataFormats.FileDrop, {strDRG}), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
+                    Raise(frm.lstTTL, "OnDragEnter", argENT)
+                    Assert.Equal(If(strDRG = Stub, DragDropEffects.Copy, DragDropEffects.None), argENT.Effect)
+                Next
+
                 Dim strFLE = {"/w/a.wad", "/w/b.PK3", "/w/c.wad", "/w/d.wad", "/w/e.wad", "/w/x.deh", "/w/y.bex", "/w/eng.exe"}
                 Raise(frm.lstTTL, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, strFLE), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                 Assert.Equal({"3", "a", "", "eng", "/w/eng.exe", "-iwad ""doom2.wad"" -file ""/w/a.wad"" ""/w/b.PK3"" ""/w/c.wad"" ""/w/d.wad"" -deh ""/w/x.deh"" -bex ""/w/y.bex"" "}, Row(frm, 2))
