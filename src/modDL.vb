@@ -98,7 +98,7 @@ Module modDL
 
         e.Effect = DragDropEffects.None
         If strDAT Is Nothing OrElse strDAT.Length = 0 Then Exit Sub
-        If bolFILE = System.IO.File.Exists(strDAT(0)) And bolFILE <> System.IO.Directory.Exists(strDAT(0)) Then
+        If If(bolFILE, System.IO.File.Exists(strDAT(0)), System.IO.Directory.Exists(strDAT(0))) Then
             e.Effect = DragDropEffects.Copy
         End If
     End Sub

@@ -16,7 +16,6 @@ Friend Module UI
             Dim evtRDY As New Threading.ManualResetEvent(False)
             Dim thrUI As New Threading.Thread(Sub()
                                                   ctlUI = New Control
-                                                  ctlUI.CreateControl()
                                                   Dim hdl = ctlUI.Handle
                                                   evtRDY.Set()
                                                   Application.Run()
