@@ -68,7 +68,8 @@ Public Class frmDMFLG
                 colCHK.Add(ctrADD)
                 colLBL.Add(strLABEL)
                 lngLFT = ctrADD.Left + ctrADD.Width + 10
-                strFLAG = LCase(strITM(2))
+                ' A flag line may end after its bit value, without the closing "|".
+                If strITM.Length > 2 Then strFLAG = LCase(strITM(2))
                 lngTOP += ctrADD.Height + 6
             End If
         Next

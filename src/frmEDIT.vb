@@ -114,7 +114,8 @@ Public Class frmEDIT
             ElseIf strTYP = "textbox" Then
                 ctrTRG.Text = ""
             ElseIf strTYP = "combobox" Then
-                DirectCast(ctrTRG, ComboBox).SelectedIndex = 0
+                ' A range such as "5-1" builds an empty list, which has no index 0.
+                If DirectCast(ctrTRG, ComboBox).Items.Count > 0 Then DirectCast(ctrTRG, ComboBox).SelectedIndex = 0
             End If
         Next
 
@@ -253,7 +254,7 @@ Public Class frmEDIT
                 intCHK += 1
 
                 ' An empty second field makes a section heading. Otherwise the second field is the
-                ' option text, and a third field must be present, even if empty.
+                ' option text, and a missing third field counts as empty.
                 If strTXT(1) = "" Then
                     'ラベル
                     STP += 6
@@ -278,6 +279,7 @@ Public Class frmEDIT
                     OTHER = ChkAdd.Left + ChkAdd.Width + 13
 
                     'その他
+                    If strTXT.Length < 3 Then ReDim Preserve strTXT(2)
                     strAEG = LCase(strTXT(2))
                     ' Third field kinds: empty gives a checkbox only, all x gives a text box, ","
                     ' or "-" gives a list, and file, file2, dir or all y gives a text box with a

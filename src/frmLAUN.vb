@@ -252,13 +252,13 @@ Public Class frmLAUN
         Dim lviSEL As System.Windows.Forms.ListViewItem = lstTTL.Items(intROW)
         ' SubItems: 0 sort key, 1 No., 2 NAME, 3 MEMO, 4 Engine, 5 PATH, 6 Option.
         Dim strPAT As String = lviSEL.SubItems(5).Text
+        ' Quotes are removed before the check, and the path is wrapped again so spaces survive;
+        ' the options are appended unquoted.
+        strPAT = Replace(strPAT, """", "")
 
         If Dir(strPAT) = "" Or strPAT = "" Then
             MessageBox.Show("DOOMエンジンが見つかりません。", "dlaunch", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
-            ' Quotes are removed and the path is wrapped again so spaces survive; the options are
-            ' appended unquoted.
-            strPAT = Replace(strPAT, """", "")
             Shell("""" & strPAT & """ " & lviSEL.SubItems(6).Text, AppWinStyle.NormalFocus)
         End If
     End Sub
@@ -439,9 +439,8 @@ Public Class frmLAUN
         End If
 
         strINI = strパス & "\dlaunch.ini"
-        ' If dlaunch.ini cannot be read, the constructor returns here, so frmEDI and frmFLG are
-        ' not created and the MouseClick handler is not attached.
-        If テキスト読込(strINI, strDAT, "Shift_JIS") = False Then Exit Sub
+        ' Without a readable dlaunch.ini (the first run) the list starts empty; saving creates it.
+        If テキスト読込(strINI, strDAT, "Shift_JIS") = False Then strDAT = ""
 
         strDAW = Split(strDAT, vbCrLf)
         ReDim lviLOP(0)

@@ -34,6 +34,13 @@ Public Class JobTests
                 frm.btnADD.PerformClick()
                 Assert.Equal({"3", "New", "", "", "", ""}, Row(frm, 2))
                 Assert.True(frm.lstTTL.Items(2).Selected)
+
+                ' On the first run there is no dlaunch.ini; a new row still opens in the editor.
+                Swap("dlaunch.ini", Nothing)
+                frm = Start(Nothing)
+                frm.btnADD.PerformClick()
+                frm.btnEDI.PerformClick()
+                Assert.Equal("New", modDL.frmEDI.txtNAME.Text)
             End Sub)
     End Sub
 
@@ -91,6 +98,13 @@ Public Class JobTests
                 chkTIM = Panel(modDL.frmEDI.pnlOTR, "-timer", ctlINP)
                 Assert.True(chkTIM.Checked)
                 Assert.Equal("20", ctlINP.Text)
+
+                ' A range that runs down lists nothing, and a line may end after its option.
+                Swap("dlaunch.txt", "Skill|-skill|5-1" & vbCrLf & "Fast|-fast" & vbCrLf)
+                frm = Start(strINI)
+                frm.lstTTL.Items(0).Selected = True
+                frm.btnEDI.PerformClick()
+                Assert.True(Panel(modDL.frmEDI.pnlOTR, "-fast", ctlINP).Checked)
             End Sub)
     End Sub
 
@@ -130,6 +144,11 @@ Public Class JobTests
                 Assert.False(modDL.frmFLG.Visible)
                 DirectCast(modDL.frmEDI.pnlOTR.Controls(chkFLG.Name & "-2"), Button).PerformClick()
                 Assert.True(chkONE.Checked)
+
+                ' A flag line may end after its bit value.
+                Swap("dldmflag.txt", "zdoom dmflag1|" & vbCrLf & "No health|1" & vbCrLf)
+                Start(Nothing)
+                Assert.Equal("No health", modDL.frmFLG.pnlOTR.Controls(1).Text)
             End Sub)
     End Sub
 

@@ -9,7 +9,7 @@ Imports System.Reflection
 Friend Module UI
     Private ctlUI As Control
     Private frmCUR As frmLAUN
-    Private bytINI() As Byte
+    Private colORG As New Dictionary(Of String, Byte())
 
     Public Sub Run(ByVal act As Action)
         If ctlUI Is Nothing Then
@@ -46,6 +46,12 @@ Friend Module UI
         End Get
     End Property
 
+    ''' <summary>Writes strTXT into the data file strFLE, or removes it for Nothing, until Restore.</summary>
+    Public Sub Swap(ByVal strFLE As String, ByVal strTXT As String)
+        If Not colORG.ContainsKey(strFLE) Then colORG(strFLE) = IO.File.ReadAllBytes(PathOf(strFLE))
+        If strTXT Is Nothing Then IO.File.Delete(PathOf(strFLE)) Else IO.File.WriteAllText(PathOf(strFLE), strTXT)
+    End Sub
+
     ''' <summary>
     ''' Closes the last main window and opens a new one, shown, on strINI (Nothing keeps the files
     ''' as they are; otherwise dlengine.ini is removed).
@@ -56,8 +62,7 @@ Friend Module UI
             frmCUR.Close()
         End If
         If strINI IsNot Nothing Then
-            If bytINI Is Nothing Then bytINI = IO.File.ReadAllBytes(PathOf("dlaunch.ini"))
-            IO.File.WriteAllText(PathOf("dlaunch.ini"), Replace(strINI, "%STUB%", Stub))
+            Swap("dlaunch.ini", Replace(strINI, "%STUB%", Stub))
             IO.File.Delete(PathOf("dlengine.ini"))
         End If
         frmCUR = Global.dlaunch.My.MyProject.Forms.frmLAUN
@@ -68,7 +73,10 @@ Friend Module UI
 
     ''' <summary>Puts the shipped data files back.</summary>
     Public Sub Restore()
-        If bytINI IsNot Nothing Then IO.File.WriteAllBytes(PathOf("dlaunch.ini"), bytINI)
+        For Each kvpORG In colORG
+            IO.File.WriteAllBytes(PathOf(kvpORG.Key), kvpORG.Value)
+        Next
+        colORG.Clear()
         IO.File.Delete(PathOf("dlengine.ini"))
     End Sub
 
