@@ -14,16 +14,24 @@ Friend Module UI
     Public Sub Run(ByVal act As Action)
         If ctlUI Is Nothing Then
             Dim evtRDY As New Threading.ManualResetEvent(False)
+            Dim exUI As Exception = Nothing
             Dim thrUI As New Threading.Thread(Sub()
-                                                  ctlUI = New Control
-                                                  Dim hdl = ctlUI.Handle
+                                                  Try
+                                                      ctlUI = New Control
+                                                      Dim hdl = ctlUI.Handle
+                                                  Catch ex As Exception
+                                                      exUI = ex
+                                                      ctlUI = Nothing
+                                                  End Try
                                                   evtRDY.Set()
-                                                  Application.Run()
+                                                  If exUI Is Nothing Then Application.Run()
                                               End Sub)
             thrUI.IsBackground = True
             thrUI.SetApartmentState(Threading.ApartmentState.STA)
             thrUI.Start()
             evtRDY.WaitOne()
+            ' Without a display the thread has no message loop; fail here, not in Invoke's wait.
+            If exUI IsNot Nothing Then Throw exUI
         End If
         Dim exERR As Exception = Nothing
         ctlUI.Invoke(New MethodInvoker(Sub()
