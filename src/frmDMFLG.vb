@@ -18,9 +18,8 @@ Public Class frmDMFLG
     End Property
     Public Sub New()
         Dim ctrADD As Control
-        Dim lngCNT As Integer, lngLFT As Integer, lngTOP As Integer
+        Dim lngCNT As Integer, lngTOP As Integer
         Dim strLABEL As String = ""
-        Dim strFLAG As String
         Dim strARY() As String
         Dim strNAM As String
 
@@ -67,9 +66,6 @@ Public Class frmDMFLG
                 ' pairs.
                 colCHK.Add(ctrADD)
                 colLBL.Add(strLABEL)
-                lngLFT = ctrADD.Left + ctrADD.Width + 10
-                ' A flag line may end after its bit value, without the closing "|".
-                If strITM.Length > 2 Then strFLAG = LCase(strITM(2))
                 lngTOP += ctrADD.Height + 6
             End If
         Next
@@ -77,8 +73,6 @@ Public Class frmDMFLG
     End Sub
     Private Sub SetCTR(ByVal ctrADD As Control, ByVal intTOP As Integer, ByVal intLEFT As Integer, _
                        ByVal strNAM As String, ByVal lngTYP As enmTYP)
-        Dim fntOLD As Font
-        Dim fntSTY As FontStyle
         ctrADD.Top = intTOP
         ctrADD.Left = intLEFT
         Select Case lngTYP
@@ -89,9 +83,7 @@ Public Class frmDMFLG
             Case enmTYP.LABEL
                 ctrADD.Anchor = AnchorStyles.Top Or AnchorStyles.Left
                 ctrADD.Name = strNAM
-                fntOLD = ctrADD.Font
-                fntSTY = FontStyle.Underline Or FontStyle.Bold
-                ctrADD.Font = New Font(fntOLD, fntSTY)
+                ctrADD.Font = New Font(ctrADD.Font, FontStyle.Underline Or FontStyle.Bold)
         End Select
         ctrADD.AutoSize = True
         pnlOTR.Controls.Add(ctrADD)
@@ -157,7 +149,7 @@ Public Class frmDMFLG
             txtOTR.Text = lngOK
         End If
         If Not chkOTR Is Nothing Then
-            chkOTR.Checked = CBool(lngOK > 0)
+            chkOTR.Checked = lngOK > 0
         End If
         Me.Hide()
     End Sub

@@ -110,7 +110,7 @@ Public Class frmEDIT
             strTYP = LCase(TypeName(ctrTRG))
             If strTYP = "checkbox" Then
                 DirectCast(ctrTRG, CheckBox).Checked = False
-                colCHK.Add(DirectCast(ctrTRG, CheckBox))
+                colCHK.Add(ctrTRG)
             ElseIf strTYP = "textbox" Then
                 ctrTRG.Text = ""
             ElseIf strTYP = "combobox" Then

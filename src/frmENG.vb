@@ -79,9 +79,7 @@ Public Class frmENG
     ''' bolDEL case skips the text check. On failure it shows the warning and returns False.
     ''' </summary>
     Private Function CHECK(ByVal lngROW As Long, ByVal bolDEL As Boolean) As Boolean
-        Dim lngCHK As Long
         Dim strMSG As String = ""
-        lngCHK = 0
         Select Case True
             Case lngROW < 0
                 strMSG = "一覧を選択をして下さい。"

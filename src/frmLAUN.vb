@@ -177,17 +177,17 @@ Public Class frmLAUN
     End Sub
 
     Private Sub lstTTL_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lstTTL.ColumnClick
-        Dim intIDX As Integer
+        Dim srtSRT As System.Windows.Forms.SortOrder
 
         ' The toggle follows the last order applied to any column, so clicking a different column
         ' also reverses the direction.
         If srtWRK = SortOrder.Ascending Then
-            intIDX = CInt(SortOrder.Descending)
+            srtSRT = SortOrder.Descending
         Else
-            intIDX = CInt(SortOrder.Ascending)
+            srtSRT = SortOrder.Ascending
         End If
 
-        リストソート(e.Column, CType(intIDX, SortOrder))
+        リストソート(e.Column, srtSRT)
     End Sub
 
     Private Sub リストソート(ByVal intSEL As Integer, ByVal srtSRT As System.Windows.Forms.SortOrder)
@@ -218,7 +218,7 @@ Public Class frmLAUN
         Next
 
         'ソート実行
-        Array.Sort(avtREC, CType(itmCMP, IComparer))
+        Array.Sort(avtREC, itmCMP)
         srtWRK = srtSRT
 
         '再更新
