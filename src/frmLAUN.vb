@@ -327,7 +327,7 @@ Public Class frmLAUN
         Dim lviSEL As System.Windows.Forms.ListViewItem
 
         'サイズ情報
-        strDAT = "#SIZE|" & CStr(Me.Width) & "|" & CStr(Me.Height) & "|" & _
+        strDAT = strSIZE & "|" & CStr(Me.Width) & "|" & CStr(Me.Height) & "|" & _
                  CStr(lstTTL.Columns(1).Width) & "|" & _
                  CStr(lstTTL.Columns(2).Width) & "|" & _
                  CStr(lstTTL.Columns(3).Width) & "|" & _
