@@ -221,7 +221,7 @@ Public Class frmEDIT
     Public Sub New()
         Dim strLIN As String
         Dim strITM As String
-        Dim strAEG As String
+        Dim strARG As String
         Dim strFILE As String
         Dim strTXT() As String
         Dim strWRK() As String
@@ -230,7 +230,7 @@ Public Class frmEDIT
         Dim bolBUTTON2 As Boolean
         Dim STP As Integer
         Dim STPCNT As Double
-        Dim OTHER As Integer
+        Dim intLFT As Integer
 
         '必須のメソッド呼び出し
         Dim strTRG As String = ""
@@ -276,30 +276,30 @@ Public Class frmEDIT
 
                     ' With the checkbox at Left 3 and Width 160, the input column starts at 3 +
                     ' 160 + 13 = 176.
-                    OTHER = ChkAdd.Left + ChkAdd.Width + 13
+                    intLFT = ChkAdd.Left + ChkAdd.Width + 13
 
                     'その他
                     If strTXT.Length < 3 Then ReDim Preserve strTXT(2)
-                    strAEG = LCase(strTXT(2))
+                    strARG = LCase(strTXT(2))
                     ' Third field kinds: empty gives a checkbox only, all x gives a text box, ","
                     ' or "-" gives a list, and file, file2, dir or all y gives a text box with a
                     ' "..." button.
                     If strTXT(2) = "" Then
-                    ElseIf Replace(strAEG, "x", "") = "" Then
+                    ElseIf Replace(strARG, "x", "") = "" Then
                         'テキストボックス
                         ctrADD = New TextBox
                         ' Each x allows one character, so "xxx" gives MaxLength 3.
-                        DirectCast(ctrADD, TextBox).MaxLength = Len(strAEG)
-                        SetCTR(ctrADD, STP, OTHER, strFILE, enmTYP.OTHER)
+                        DirectCast(ctrADD, TextBox).MaxLength = Len(strARG)
+                        SetCTR(ctrADD, STP, intLFT, strFILE, enmTYP.OTHER)
                         AddHandler DirectCast(ctrADD, TextBox).TextChanged, AddressOf SET_OTHER
 
-                    ElseIf InStr(strAEG, ",") > 0 Or InStr(strAEG, "-") > 0 Then
+                    ElseIf InStr(strARG, ",") > 0 Or InStr(strARG, "-") > 0 Then
                         ctrADD = New ComboBox
                         With DirectCast(ctrADD, ComboBox)
                             'ドロップダウンリスト
                             .DropDownStyle = ComboBoxStyle.DropDownList
                             ' A "," takes priority over "-", so "a-b,c" is read as a list.
-                            If InStr(strAEG, ",") > 0 Then
+                            If InStr(strARG, ",") > 0 Then
                                 '小ルーチン
                                 For Each strITM In Split(strTXT(2), ",")
                                     .Items.Add(strITM)
@@ -318,29 +318,29 @@ Public Class frmEDIT
                             If .Items.Count > 0 Then .SelectedIndex = 0
                             AddHandler .SelectedIndexChanged, AddressOf SET_OTHER
                         End With
-                        SetCTR(ctrADD, STP, OTHER, strFILE, enmTYP.OTHER)
+                        SetCTR(ctrADD, STP, intLFT, strFILE, enmTYP.OTHER)
 
-                    ElseIf strAEG = "file" Or strAEG = "file2" Or strAEG = "dir" Or Replace(strAEG, "y", "") = "" Then
+                    ElseIf strARG = "file" Or strARG = "file2" Or strARG = "dir" Or Replace(strARG, "y", "") = "" Then
                         'テキストボックスとボタン
                         ctrADD = New TextBox
                         ' All-y text boxes get no drag and drop.
-                        If Replace(strAEG, "y", "") <> "" Then
+                        If Replace(strARG, "y", "") <> "" Then
                             'DragDrop
                             ctrADD.AllowDrop = True
-                            If strAEG = "dir" Then
+                            If strARG = "dir" Then
                                 AddHandler CType(ctrADD, TextBox).DragEnter, AddressOf txtDIR_DragEnter
                             Else
                                 AddHandler CType(ctrADD, TextBox).DragEnter, AddressOf txtFile_DragEnter
                             End If
                             AddHandler CType(ctrADD, TextBox).DragDrop, AddressOf txtFile_DragDrop
                         End If
-                        SetCTR(ctrADD, STP, OTHER, strFILE, enmTYP.OTHER)
+                        SetCTR(ctrADD, STP, intLFT, strFILE, enmTYP.OTHER)
                         AddHandler DirectCast(ctrADD, TextBox).TextChanged, AddressOf SET_OTHER
 
                         'ボタン
-                        OTHER = ctrADD.Left + ctrADD.Width + 5
+                        intLFT = ctrADD.Left + ctrADD.Width + 5
                         ctrADD = New Button
-                        Select Case strAEG
+                        Select Case strARG
                             Case "dir"
                                 AddHandler CType(ctrADD, Button).Click, AddressOf btnDIR_Click
                             Case "file"
@@ -357,7 +357,7 @@ Public Class frmEDIT
                                     AddHandler CType(ctrADD, Button).Click, AddressOf btnDMFLG2_Click
                                 End If
                         End Select
-                        SetCTR(ctrADD, STP, OTHER, strFILE, enmTYP.BUTTON)
+                        SetCTR(ctrADD, STP, intLFT, strFILE, enmTYP.BUTTON)
                     End If
 
                     STP += (ChkAdd.Height + 6)

@@ -59,19 +59,19 @@ Public Class frmENG
         End If
     End Sub
 
-    Private Sub ADD_ENG(ByVal arg As Integer)
+    Private Sub ADD_ENG(ByVal intROW As Integer)
         frmLAUN.PATH = Me.txtENG.Text
-        Me.lstENG.Items.Insert(arg, Me.txtENG.Text)
+        Me.lstENG.Items.Insert(intROW, Me.txtENG.Text)
 
         txtENG.Text = ""
     End Sub
 
-    Private Sub DEL_ENG(ByVal arg As Integer)
+    Private Sub DEL_ENG(ByVal intROW As Integer)
         ' The row is read before RemoveAt because its path is needed to drop it from PAT.
-        If frmLAUN.PAT.Contains(Me.lstENG.Items(arg)) = True Then
-            frmLAUN.PAT.Remove(Me.lstENG.Items(arg))
+        If frmLAUN.PAT.Contains(Me.lstENG.Items(intROW)) = True Then
+            frmLAUN.PAT.Remove(Me.lstENG.Items(intROW))
         End If
-        Me.lstENG.Items.RemoveAt(arg)
+        Me.lstENG.Items.RemoveAt(intROW)
     End Sub
 
     ''' <summary>
@@ -105,8 +105,8 @@ Public Class frmENG
         ' The list is rebuilt on every close, so the editor's choices match this list however the
         ' dialog closes.
         modDL.frmEDI.cmbPATH.Items.Clear()
-        For Each strITEM As Object In lstENG.Items
-            modDL.frmEDI.cmbPATH.Items.Add(strITEM)
+        For Each objENG As Object In lstENG.Items
+            modDL.frmEDI.cmbPATH.Items.Add(objENG)
         Next
 
     End Sub

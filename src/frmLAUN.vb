@@ -349,8 +349,8 @@ Public Class frmLAUN
         If テキスト書込(strINI, strDAT, "Shift_JIS") = True Then
             'エンジンファイル
             strDAT = ""
-            For Each o As Object In colPAT
-                strDAT = strDAT & o & vbCrLf
+            For Each objPAT As Object In colPAT
+                strDAT = strDAT & objPAT & vbCrLf
             Next
             テキスト書込(strENG, strDAT, "Shift_JIS")
 
@@ -420,8 +420,8 @@ Public Class frmLAUN
         Dim intLOP As Integer
         Dim lviLOP() As ListViewItem
         Dim strDAT As String = ""
-        Dim strDAW() As String
-        Dim strDAX() As String
+        Dim strLIN() As String
+        Dim strFLD() As String
         Dim strIWD() As String
 
         'エンジンリスト
@@ -432,9 +432,9 @@ Public Class frmLAUN
         strENG = strパス + "\dlengine.ini"
 
         If テキスト読込(strENG, strDAT, "Shift_JIS") = True Then
-            strDAW = Split(strDAT, vbCrLf)
-            For intLOP = 0 To strDAW.Length - 1
-                PATH = strDAW(intLOP)
+            strLIN = Split(strDAT, vbCrLf)
+            For intLOP = 0 To strLIN.Length - 1
+                PATH = strLIN(intLOP)
             Next
         End If
 
@@ -442,44 +442,44 @@ Public Class frmLAUN
         ' Without a readable dlaunch.ini (the first run) the list starts empty; saving creates it.
         If テキスト読込(strINI, strDAT, "Shift_JIS") = False Then strDAT = ""
 
-        strDAW = Split(strDAT, vbCrLf)
+        strLIN = Split(strDAT, vbCrLf)
         ReDim lviLOP(0)
         ReDim strIWD(0)
-        For intLOP = 0 To strDAW.Length - 1
-            strDAX = Split(strDAW(intLOP), "|")
+        For intLOP = 0 To strLIN.Length - 1
+            strFLD = Split(strLIN(intLOP), "|")
 
             ' Lines starting with "#" (the column header and #SIZE) and lines with fewer than four
             ' fields, such as the empty piece after the final vbCrLf, never become rows.
-            If Mid(strDAW(intLOP), 1, 1) <> "#" And strDAX.Length >= 4 Then
+            If Mid(strLIN(intLOP), 1, 1) <> "#" And strFLD.Length >= 4 Then
                 '設定リストを格納
                 全件 += 1
                 ReDim Preserve lviLOP(全件 - 1)
                 lviLOP(全件 - 1) = New ListViewItem
                 With lviLOP(全件 - 1)
                     .SubItems.Add(CStr(全件))
-                    .SubItems.Add(strDAX(0))
-                    .SubItems.Add(strDAX(1))
-                    .SubItems.Add(GetFLE(strDAX(2)))
-                    .SubItems.Add(strDAX(2))
-                    .SubItems.Add(strDAX(3))
+                    .SubItems.Add(strFLD(0))
+                    .SubItems.Add(strFLD(1))
+                    .SubItems.Add(GetFLE(strFLD(2)))
+                    .SubItems.Add(strFLD(2))
+                    .SubItems.Add(strFLD(3))
                 End With
                 ' Each row's -iwad value and engine path feed the editor's combo lists.
-                GetOPT(strDAX(3), "-iwad", strIWD)
+                GetOPT(strFLD(3), "-iwad", strIWD)
                 IWAD = strIWD(0)
-                PATH = strDAX(2)
-            ElseIf strDAX(0) = strSIZE Then
+                PATH = strFLD(2)
+            ElseIf strFLD(0) = strSIZE Then
                 'サイズ情報を格納
-                Me.Width = CInt(Val(strDAX(1)))
-                Me.Height = CInt(Val(strDAX(2)))
-                lstTTL.Columns(1).Width = CInt(Val(strDAX(3)))
-                lstTTL.Columns(2).Width = CInt(Val(strDAX(4)))
-                lstTTL.Columns(3).Width = CInt(Val(strDAX(5)))
-                lstTTL.Columns(4).Width = CInt(Val(strDAX(6)))
+                Me.Width = CInt(Val(strFLD(1)))
+                Me.Height = CInt(Val(strFLD(2)))
+                lstTTL.Columns(1).Width = CInt(Val(strFLD(3)))
+                lstTTL.Columns(2).Width = CInt(Val(strFLD(4)))
+                lstTTL.Columns(3).Width = CInt(Val(strFLD(5)))
+                lstTTL.Columns(4).Width = CInt(Val(strFLD(6)))
                 ' Fields 7 and 8 are optional, so a #SIZE line without the last two column widths
                 ' still loads; Val turns non-numeric fields into 0.
-                If UBound(strDAX) >= 8 Then
-                    lstTTL.Columns(5).Width = CInt(Val(strDAX(7)))
-                    lstTTL.Columns(6).Width = CInt(Val(strDAX(8)))
+                If UBound(strFLD) >= 8 Then
+                    lstTTL.Columns(5).Width = CInt(Val(strFLD(7)))
+                    lstTTL.Columns(6).Width = CInt(Val(strFLD(8)))
                 End If
             End If
         Next
